@@ -306,6 +306,7 @@ Partial Class Form1
         Me.MinimumSize = New System.Drawing.Size(808, 220)
         Me.Name = "Form1"
         Me.Opacity = 0R
+        Me.ShowInTaskbar = False
         Me.Text = "Form1"
         Me.GroupBox3.ResumeLayout(False)
         Me.GroupBox3.PerformLayout()

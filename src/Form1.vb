@@ -35,9 +35,10 @@ Public Class Form1
 
         Save_INI()
 
-        ' Only a minimized form really closes, which is why OnExit minimizes first. The hooks are
-        ' released only on this path; any other close just hides to the tray.
-        If WindowState = FormWindowState.Minimized Then
+        ' Only a minimized form, or the close that OnExit asks for, really closes: OnExit minimizes
+        ' first, and under Mono the state reads back only what a window manager reports. The hooks
+        ' are released only on this path; any other close just hides to the tray.
+        If WindowState = FormWindowState.Minimized Or ExitRequested Then
 
             Form2.Close()
             sysTrayIcon.Dispose()
@@ -129,6 +130,7 @@ Public Class Form1
 #Region "TaskBar"
     Private WithEvents sysTrayIcon As NotifyIcon
     Private WithEvents sysTrayMenu As ContextMenuStrip
+    Private ExitRequested As Boolean = False
 
     Private Sub InitTrayIcon()
         Dim T As String = "Pribevel WatchDog"
@@ -160,6 +162,7 @@ Public Class Form1
         Focus()
     End Sub
     Private Sub OnExit(sender As Object, e As EventArgs)
+        ExitRequested = True
         WindowState = FormWindowState.Minimized
         Me.Close()
     End Sub
@@ -224,6 +227,16 @@ Public Class Form1
 
             sysTrayIcon.Icon = My.Resources.Watchdog3
             Form2.Hide()
+        End If
+    End Sub
+
+    Private Sub DisableAll()
+        If KeyboardEnabled = True Then
+            KeyboardEnabled = False
+            MouseEnabled = False
+
+            sysTrayIcon.Icon = My.Resources.Watchdog3_Locked
+            Form2.Show()
         End If
     End Sub
 
