@@ -36,8 +36,8 @@ Public Class Form1
         Save_INI()
 
         ' Only a minimized form, or the close that OnExit asks for, really closes: OnExit minimizes
-        ' first, and under Mono the state reads back only what a window manager reports. The hooks
-        ' are released only on this path; any other close just hides to the tray.
+        ' first, but under Mono WindowState reads back what the window manager last reported. The
+        ' hooks are released only on this path; any other close just hides to the tray.
         If WindowState = FormWindowState.Minimized Or ExitRequested Then
 
             Form2.Close()
