@@ -35,10 +35,11 @@ Public Class Form1
 
         Save_INI()
 
-        ' Only a minimized form, or the close that OnExit asks for, really closes: OnExit minimizes
-        ' first, but under Mono WindowState reads back what the window manager last reported. The
-        ' hooks are released only on this path; any other close just hides to the tray.
-        If WindowState = FormWindowState.Minimized Or ExitRequested Then
+        ' Only a minimized form, the close that OnExit asks for, or a logoff or shutdown really
+        ' closes: OnExit minimizes first, but under Mono WindowState reads back what the window
+        ' manager last reported. The hooks are released only on this path; any other close just
+        ' hides to the tray.
+        If WindowState = FormWindowState.Minimized Or ExitRequested Or e.CloseReason = CloseReason.WindowsShutDown Then
 
             Form2.Close()
             sysTrayIcon.Dispose()
@@ -167,7 +168,7 @@ Public Class Form1
         Me.Close()
     End Sub
     Private Sub sysTrayIcon_MouseDown(sender As Object, e As MouseEventArgs) Handles sysTrayIcon.MouseDown
-        If e.Button = Windows.Forms.MouseButtons.Left Then
+        If e.Button = Windows.Forms.MouseButtons.Left And TestEnableMethods() Then
             ' Moving the counter to DisableTime makes each following tick keep input locked.
             DisableCounter = DisableTime
             DisableAll()

@@ -68,7 +68,7 @@ Public Class LockTests
     End Sub
 
     <Fact>
-    Sub TrayLeftClick_LocksAtOnce()
+    Sub TrayLeftClick_LocksAtOnce_OnlyWithAnUnlockMethod()
         OnUi(Sub()
                  Dim F = Loaded()
                  F.txt_CountTime.Text = "60"
@@ -79,6 +79,17 @@ Public Class LockTests
                  Tick(F)
                  Assert.False(KeyboardEnabled)
                  Unlock(F)
+
+                 ' No unlock method: the click does not lock.
+                 F.txt_Password.Text = ""
+                 F.txt_MouseSequence.Text = ""
+                 F.chk_EnableNose.Checked = False
+                 CallPrivate(F, "sysTrayIcon_MouseDown", Nothing, New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0))
+                 Assert.True(KeyboardEnabled)
+                 Assert.False(LockScreen().Visible)
+                 F.txt_Password.Text = "PASS"
+                 F.txt_MouseSequence.Text = "LLR"
+                 F.chk_EnableNose.Checked = True
              End Sub)
     End Sub
 

@@ -19,7 +19,7 @@ Public Class SettingsWindowTests
     End Sub
 
     <Fact>
-    Sub Properties_ShowsTheWindow_Closing_HidesItToTheTray()
+    Sub Properties_ShowsTheWindow_Closing_HidesItToTheTray_ButNotAtShutdown()
         OnUi(Sub()
                  Dim F = Loaded()
                  F.Hide()
@@ -31,6 +31,13 @@ Public Class SettingsWindowTests
                  Assert.False(F.IsDisposed)
                  Assert.False(F.Visible)
                  Assert.NotEqual(IntPtr.Zero, HookHandle(F, "Mouse_OnOff"))
+
+                 Dim Shutdown As New FormClosingEventArgs(CloseReason.WindowsShutDown, False)
+                 CallPrivate(F, "Form1_FormClosing", F, Shutdown)
+                 Assert.False(Shutdown.Cancel)
+                 Assert.Equal(IntPtr.Zero, HookHandle(F, "Mouse_OnOff"))
+                 Assert.Equal(IntPtr.Zero, HookHandle(F, "Keyboard_OnOff"))
+                 ExitApp(F)
              End Sub)
     End Sub
 
