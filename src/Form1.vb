@@ -72,9 +72,7 @@ Public Class Form1
 
 
     Private Sub btn_OpenStartupFolder_Click(sender As Object, e As EventArgs) Handles btn_OpenStartupFolder.Click
-        Dim Sfolder As String
-        Sfolder = System.Environment.GetFolderPath(Environment.SpecialFolder.Startup)
-        Process.Start(Sfolder)
+        Process.Start(System.Environment.GetFolderPath(Environment.SpecialFolder.Startup))
     End Sub
 
 
@@ -90,10 +88,7 @@ Public Class Form1
 
 
     Private Sub TestIfStartupLinkExists()
-        Dim folder As String
-        folder = System.Environment.GetFolderPath(Environment.SpecialFolder.Startup)
-
-        If System.IO.File.Exists(folder & "\FennoVan.lnk") Then
+        If System.IO.File.Exists(System.Environment.GetFolderPath(Environment.SpecialFolder.Startup) & "\FennoVan.lnk") Then
             chk_StartAutomatically.Checked = True
         Else
             chk_StartAutomatically.Checked = False
@@ -134,8 +129,6 @@ Public Class Form1
     Private ExitRequested As Boolean = False
 
     Private Sub InitTrayIcon()
-        Dim T As String = "Pribevel WatchDog"
-
         ' -------------- Popup Menu
 
         sysTrayMenu = New ContextMenuStrip
@@ -149,7 +142,7 @@ Public Class Form1
 
         sysTrayIcon = New NotifyIcon
         With sysTrayIcon
-            .Text = T
+            .Text = "Pribevel WatchDog"
             .ContextMenuStrip = sysTrayMenu
             .Icon = My.Resources.Watchdog3
             .Visible = True
