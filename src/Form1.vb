@@ -88,7 +88,7 @@ Public Class Form1
 
 
     Private Sub TestIfStartupLinkExists()
-        If System.IO.File.Exists(System.Environment.GetFolderPath(Environment.SpecialFolder.Startup) & "\FennoVan.lnk") Then
+        If System.IO.File.Exists(StartupLink("FennoVan")) Then
             chk_StartAutomatically.Checked = True
         Else
             chk_StartAutomatically.Checked = False

@@ -86,8 +86,7 @@ Module Globals
 #End Region
 
 #Region "Startup folder"
-    ' The path that Form1.TestIfStartupLinkExists reads.
-    Private Function StartupLink(Name As String) As String
+    Public Function StartupLink(Name As String) As String
         Return Environment.GetFolderPath(Environment.SpecialFolder.Startup) & "\" & Name & ".lnk"
     End Function
 
